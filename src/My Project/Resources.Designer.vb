@@ -1,0 +1,31 @@
+Namespace My.Resources
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module Resources
+
+        Private resourceMan As Global.System.Resources.ResourceManager
+
+        Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+            Get
+                If resourceMan Is Nothing Then
+                    resourceMan = New Global.System.Resources.ResourceManager("uidMaker.Resources", GetType(Resources).Assembly)
+                End If
+                Return resourceMan
+            End Get
+        End Property
+
+        Friend ReadOnly Property imgLockOff() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("imgLockOff"), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property imgLockOn() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("imgLockOn"), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+    End Module
+
+End Namespace
