@@ -41,7 +41,7 @@ Public Class frmIEclipse34
         sEclipsePath = ofdEclipse.FileName
 
         'Path to eclipse folder
-        sEclipsePath = sEclipsePath.Substring(0, sEclipsePath.LastIndexOf("\"))
+        sEclipsePath = Path.GetDirectoryName(sEclipsePath)
 
         tbEclipse.Text = sEclipsePath
         sWorkspaces = readWorkspaces(sEclipsePath)

@@ -95,7 +95,6 @@ Partial Class frmIntEclipse34
         '
         'btnOk
         '
-        Me.btnOk.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnOk.Location = New System.Drawing.Point(69, 13)
         Me.btnOk.Name = "btnOk"
         Me.btnOk.Size = New System.Drawing.Size(75, 23)
