@@ -1,0 +1,134 @@
+Imports System.IO
+
+Public Class MainTests
+    Implements IDisposable
+
+    Public Sub New()
+        ResetSettings()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Forms.frmMain.Close()
+        ResetSettings()
+    End Sub
+
+    ' The main form as the program starts it, unlocked by the test itself where a job is behind
+    ' the licence.
+    Private Shared Function ShowMain(ByVal bUnlock As Boolean) As frmMain
+        Forms.frmMain.Show()
+        If bUnlock Then CallPrivate(Forms.frmMain, "enableControls", True)
+        Return Forms.frmMain
+    End Function
+
+    Private Shared Sub AssertUnlicensed(ByVal oMain As frmMain)
+        Assert.False(oMain.m_bLicensed)
+        For Each oControl As Control In New Control() {oMain.tbGenerated, oMain.cbCopy2Clip, oMain.cbExitAuto, oMain.btnGenerate}
+            Assert.False(oControl.Enabled, oControl.Name)
+        Next
+        Assert.False(oMain.tsmiCopy.Enabled)
+        Assert.False(oMain.tsmiGenerate.Enabled)
+        Assert.False(oMain.tsmiIntegrateInto.Enabled)
+        Assert.Equal("Register", oMain.tsmiRegister.Text)
+        Assert.Equal("", oMain.tbGenerated.Text)
+    End Sub
+
+    <Fact>
+    Public Sub StartsUnlicensed()
+        AssertUnlicensed(ShowMain(False))
+        Forms.frmMain.Close()
+
+        Settings.LicenseData = "this is no licence"
+        Settings.Save()
+        AssertUnlicensed(ShowMain(False))
+    End Sub
+
+    <Fact>
+    Public Sub GeneratesAndCopiesUids()
+        Dim oMain As frmMain = ShowMain(True)
+        Dim oSeen As New HashSet(Of String)
+        For Each oGenerate As Action In New Action() {AddressOf oMain.btnGenerate.PerformClick, AddressOf oMain.btnGenerate.PerformClick,
+                                                       AddressOf oMain.tsmiGenerate.PerformClick, AddressOf oMain.tsbGenerate.PerformClick}
+            oGenerate()
+            Assert.True(Guid.TryParse(oMain.tbGenerated.Text, Nothing), oMain.tbGenerated.Text)
+            Assert.True(oSeen.Add(oMain.tbGenerated.Text))
+        Next
+
+        oMain.cbCopy2Clip.Checked = True
+        Assert.Equal(oMain.tbGenerated.Text, Clipboard.GetText())
+        oMain.btnGenerate.PerformClick()
+        Assert.Equal(oMain.tbGenerated.Text, Clipboard.GetText())
+
+        oMain.cbCopy2Clip.Checked = False
+        For Each oCopy As Action In New Action() {AddressOf oMain.tsmiCopy.PerformClick, AddressOf oMain.tsbCopy.PerformClick}
+            oMain.btnGenerate.PerformClick()
+            Assert.NotEqual(oMain.tbGenerated.Text, Clipboard.GetText())
+            oCopy()
+            Assert.Equal(oMain.tbGenerated.Text, Clipboard.GetText())
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ExitButtonSavesTheOptions()
+        Dim sData As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())
+        Dim oStart As New ProcessStartInfo("mono", "uidMaker.exe") With {.UseShellExecute = False}
+        oStart.EnvironmentVariables("XDG_DATA_HOME") = sData
+        Using oProgram As Process = Process.Start(oStart)
+            Try
+                Process.Start("xdotool", "search --sync --onlyvisible --name ^uidMaker$ sleep 2 key --window %1 space").WaitForExit(30000)
+                Assert.True(oProgram.WaitForExit(30000), "the program did not end")
+            Finally
+                If Not oProgram.HasExited Then oProgram.Kill()
+            End Try
+        End Using
+        Dim sConfig As String = File.ReadAllText(Directory.GetFiles(sData, "user.config", SearchOption.AllDirectories).Single())
+        Directory.Delete(sData, True)
+        Assert.Contains("<setting name=""Copy2Clipboard"" serializeAs=""String"">", sConfig)
+        Assert.Contains("<setting name=""ExitAutomatically"" serializeAs=""String"">", sConfig)
+    End Sub
+
+    <Fact>
+    Public Sub ExitAutomaticallyRunsTheTimer()
+        Dim oMain As frmMain = ShowMain(True)
+        oMain.cbExitAuto.Checked = True
+        Assert.True(oMain.timerAutoExit.Enabled)
+        oMain.cbExitAuto.Checked = False
+        Assert.False(oMain.timerAutoExit.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheAssemblyInformation()
+        Dim asShown() As String = Nothing
+        WithDialogs(AddressOf ShowMain(False).tsmiAbout.PerformClick,
+                    Sub(oForm)
+                        Dim oAbout As frmAboutBox = oForm
+                        asShown = {oAbout.Text, oAbout.LabelProductName.Text, oAbout.LabelVersion.Text, oAbout.LabelCopyright.Text,
+                                   oAbout.LinkLabelCompanyName.Text, oAbout.TextBoxDescription.Text}
+                        oAbout.OKButton.PerformClick()
+                    End Sub)
+        Assert.Equal({"About uidMaker", "uidMaker", "Version 1.0.0.0", "Copyright © uidMaker developers 2026", "uidMaker developers",
+                      "Generates new UUID/GUID values and copies them to the clipboard."}, asShown)
+    End Sub
+
+    <Fact>
+    Public Sub HelpContentsOpensTheHelpFile()
+        Dim sViewer As String = Path.GetTempFileName()
+        Dim sRecord As String = sViewer & ".arg"
+        File.WriteAllText(sViewer, "#!/bin/sh" & vbLf & "echo ""$1"" > """ & sRecord & """" & vbLf)
+        Process.Start("chmod", "+x " & sViewer).WaitForExit()
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", sViewer)
+        Try
+            ShowMain(False).tsmiContents.PerformClick()
+            For iWait As Integer = 1 To 100
+                If File.Exists(sRecord) AndAlso File.ReadAllText(sRecord).Length > 0 Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.Equal("uidMaker.chm", File.ReadAllText(sRecord).Trim())
+            Assert.Equal("ITSF", New String(File.ReadAllText("uidMaker.chm").Take(4).ToArray()))
+        Finally
+            Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Nothing)
+            File.Delete(sViewer)
+            File.Delete(sRecord)
+        End Try
+    End Sub
+
+End Class
