@@ -9,6 +9,7 @@ Public Class MainTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Forms.frmMain.Close()
+        Application.DoEvents()
         ResetSettings()
     End Sub
 
@@ -74,7 +75,7 @@ Public Class MainTests
         oStart.EnvironmentVariables("XDG_DATA_HOME") = sData
         Using oProgram As Process = Process.Start(oStart)
             Try
-                Process.Start("xdotool", "search --sync --onlyvisible --name ^uidMaker$ sleep 2 key --window %1 space").WaitForExit(30000)
+                Process.Start("xdotool", "search --sync --onlyvisible --pid " & oProgram.Id & " --name ^uidMaker$ sleep 2 key --window %1 space").WaitForExit(30000)
                 Assert.True(oProgram.WaitForExit(30000), "the program did not end")
             Finally
                 If Not oProgram.HasExited Then oProgram.Kill()
