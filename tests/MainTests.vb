@@ -111,19 +111,29 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub HelpContentsOpensTheHelpFile()
+    Public Sub HelpContentsAndF1OpenTheHelpFile()
         Dim sViewer As String = Path.GetTempFileName()
         Dim sRecord As String = sViewer & ".arg"
-        File.WriteAllText(sViewer, "#!/bin/sh" & vbLf & "echo ""$1"" > """ & sRecord & """" & vbLf)
+        File.WriteAllText(sViewer, "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & sRecord & """" & vbLf)
         Process.Start("chmod", "+x " & sViewer).WaitForExit()
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", sViewer)
+        Dim waitForViewer = Function(iCalls As Integer) As String()
+                                For iWait As Integer = 1 To 100
+                                    If File.Exists(sRecord) AndAlso File.ReadAllLines(sRecord).Length >= iCalls Then Exit For
+                                    Threading.Thread.Sleep(100)
+                                Next
+                                Return File.ReadAllLines(sRecord)
+                            End Function
         Try
             ShowMain(False).tsmiContents.PerformClick()
-            For iWait As Integer = 1 To 100
-                If File.Exists(sRecord) AndAlso File.ReadAllText(sRecord).Length > 0 Then Exit For
-                Threading.Thread.Sleep(100)
-            Next
-            Assert.Equal("uidMaker.chm", File.ReadAllText(sRecord).Trim())
+            Assert.Equal({"uidMaker.chm"}, waitForViewer(1))
+
+            ' F1 in the Register dialog's name field, as the program's message filter gets it.
+            Forms.frmRegister.Show()
+            Dim oF1 As Message = Message.Create(Forms.frmRegister.tbRegistrationName.Handle, &H100, New IntPtr(Keys.F1), IntPtr.Zero)
+            CType(Global.uidMaker.My.MyProject.Application, IMessageFilter).PreFilterMessage(oF1)
+            Forms.frmRegister.Close()
+            Assert.Equal({"uidMaker.chm", "uidMaker.chm"}, waitForViewer(2))
             Assert.Equal("ITSF", New String(File.ReadAllText("uidMaker.chm").Take(4).ToArray()))
         Finally
             Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Nothing)
