@@ -13,11 +13,13 @@ Namespace My
 
         Private Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
             Const WM_KEYDOWN As Integer = &H100
-            Dim oControl As Control = Control.FromChildHandle(m.HWnd)
+            If m.Msg <> WM_KEYDOWN OrElse CInt(m.WParam) <> Keys.F1 Then Return False
 
-            If m.Msg = WM_KEYDOWN AndAlso CInt(m.WParam) = Keys.F1 AndAlso oControl IsNot Nothing AndAlso oControl.FindForm() IsNot oControl Then
+            Dim oControl As Control = Control.FromChildHandle(m.HWnd)
+            Dim oForm As Form = If(oControl Is Nothing, Nothing, oControl.FindForm())
+            If oForm IsNot Nothing AndAlso oForm IsNot oControl Then
                 GetType(Control).GetMethod("OnHelpRequested", BindingFlags.NonPublic Or BindingFlags.Instance) _
-                    .Invoke(oControl.FindForm(), New Object() {New HelpEventArgs(Control.MousePosition)})
+                    .Invoke(oForm, New Object() {New HelpEventArgs(Control.MousePosition)})
             End If
             Return False
         End Function
