@@ -26,6 +26,14 @@ Friend Module Helpers
         Settings.Save()
     End Sub
 
+    ' The main form as the program starts it, unlocked by the test itself where a job is behind
+    ' the licence.
+    Friend Function ShowMain(ByVal bUnlock As Boolean) As frmMain
+        Forms.frmMain.Show()
+        If bUnlock Then CallPrivate(Forms.frmMain, "enableControls", True)
+        Return Forms.frmMain
+    End Function
+
     Friend Function CallPrivate(ByVal oTarget As Object, ByVal sMethod As String, ByVal ParamArray aArgs() As Object) As Object
         Return oTarget.GetType().GetMethod(sMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(oTarget, aArgs)
     End Function

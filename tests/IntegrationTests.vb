@@ -26,9 +26,7 @@ Public Class IntegrationTests
     Private Shared Function ShowCommercialMain() As frmMain
         Settings.RegistrationType = "Commercial"
         Settings.Save()
-        Forms.frmMain.Show()
-        CallPrivate(Forms.frmMain, "enableControls", True)
-        Return Forms.frmMain
+        Return ShowMain(True)
     End Function
 
     ' A stand-in Eclipse folder whose prefs file lists the given workspaces as Eclipse on Windows writes it.

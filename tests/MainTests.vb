@@ -13,14 +13,6 @@ Public Class MainTests
         ResetSettings()
     End Sub
 
-    ' The main form as the program starts it, unlocked by the test itself where a job is behind
-    ' the licence.
-    Private Shared Function ShowMain(ByVal bUnlock As Boolean) As frmMain
-        Forms.frmMain.Show()
-        If bUnlock Then CallPrivate(Forms.frmMain, "enableControls", True)
-        Return Forms.frmMain
-    End Function
-
     Private Shared Sub AssertUnlicensed(ByVal oMain As frmMain)
         Assert.False(oMain.m_bLicensed)
         For Each oControl As Control In New Control() {oMain.tbGenerated, oMain.cbCopy2Clip, oMain.cbExitAuto, oMain.btnGenerate}
