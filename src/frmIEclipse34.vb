@@ -44,6 +44,7 @@ Public Class frmIEclipse34
         sEclipsePath = Path.GetDirectoryName(sEclipsePath)
 
         tbEclipse.Text = sEclipsePath
+        clbWorkspaces.Items.Clear()
         sWorkspaces = readWorkspaces(sEclipsePath)
 
         ' A missing prefs file or a missing key also ends up here.
@@ -130,14 +131,15 @@ Public Class frmIEclipse34
                 sSubString = sSourceText.Substring(iPositionBegin, iPositionEnd - iPositionBegin)
 
                 ' VB strings have no escapes, so this separator is the two characters backslash
-                ' and n, which the prefs file uses between paths. It is not a line break.
+                ' and n, which the prefs file uses between paths. It is not a line break. Escaped
+                ' backslashes are set aside first, so a folder whose name starts with n is not split.
                 sSeparator = New String() {"\n"}
-                asWorkspaces = sSubString.Split(sSeparator, StringSplitOptions.RemoveEmptyEntries)
+                asWorkspaces = sSubString.Replace("\\", ControlChars.NullChar).Split(sSeparator, StringSplitOptions.RemoveEmptyEntries)
 
                 ' This undoes the properties-file escapes in each path. For example,
                 ' C\:\\ws1\nC\:\\ws2 becomes C:\ws1 and C:\ws2.
                 For i = (asWorkspaces.GetLowerBound(0)) To (asWorkspaces.GetUpperBound(0))
-                    asWorkspaces(i) = asWorkspaces(i).Replace("\\", "\")
+                    asWorkspaces(i) = asWorkspaces(i).Replace(ControlChars.NullChar, "\")
                     asWorkspaces(i) = asWorkspaces(i).Replace("\:", ":")
                 Next
             End If
@@ -192,7 +194,7 @@ Public Class frmIEclipse34
         sContents += "<stringAttribute key=""org.eclipse.ui.externaltools.ATTR_LAUNCH_CONFIGURATION_BUILD_SCOPE"" value=""${none}""/>" & ControlChars.CrLf
         ' The tool is launched from the path of the currently running executable. Moving the
         ' program afterwards leaves the launch file pointing at the old location.
-        sContents += "<stringAttribute key=""org.eclipse.ui.externaltools.ATTR_LOCATION"" value=""" & Application.ExecutablePath & """/>" & ControlChars.CrLf
+        sContents += "<stringAttribute key=""org.eclipse.ui.externaltools.ATTR_LOCATION"" value=""" & System.Security.SecurityElement.Escape(Application.ExecutablePath) & """/>" & ControlChars.CrLf
         'ending
         sContents += "</launchConfiguration>" & ControlChars.CrLf
 
@@ -303,6 +305,8 @@ Public Class frmIEclipse34
         bEverythingOkay = True
 
         sConfContents = My.Computer.FileSystem.ReadAllText(sPathConf)
+        ' The hooks below end in CrLf, so other line breaks are made CrLf first.
+        sConfContents = sConfContents.Replace(ControlChars.CrLf, ControlChars.Lf).Replace(ControlChars.Lf, ControlChars.CrLf)
 
         'Remove possible previous entries
         sEntry = "<launch memento=""&lt;?xml version=&quot;1.0&quot; encoding=&quot;UTF-8&quot; standalone=&quot;no&quot;?&gt;&#13;&#10;&lt;launchConfiguration local=&quot;true&quot; path=&quot;uidMaker.launch&quot;/&gt;&#13;&#10;""/>" & ControlChars.CrLf
@@ -311,6 +315,11 @@ Public Class frmIEclipse34
         'Test the beging/end launch group
         sHookLtBegin = "<launchGroup id=""org.eclipse.ui.externaltools.launchGroup"">" & ControlChars.CrLf
         iHookLtBegin = sConfContents.IndexOf(sHookLtBegin)
+        ' A history without the group gets an empty one before its end; its sections are added below.
+        If (iHookLtBegin = -1) And sConfContents.Contains("</launchHistory>") Then
+            iHookLtBegin = sConfContents.LastIndexOf("</launchHistory>")
+            sConfContents = sConfContents.Insert(iHookLtBegin, sHookLtBegin & "</launchGroup>" & ControlChars.CrLf)
+        End If
         If iHookLtBegin = -1 Then
             bEverythingOkay = False
         Else

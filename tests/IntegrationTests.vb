@@ -89,6 +89,7 @@ Public Class IntegrationTests
     <Fact>
     Public Sub WorkspacesAreReadFromThePrefsFile()
         Assert.Equal({"C:\ws1", "D:\work\ws2"}, ReadWorkspaces("RECENT_WORKSPACES=C\:\\ws1\nD\:\\work\\ws2" & vbCrLf))
+        Assert.Equal({"C:\new\ws1", "C:\ws2"}, ReadWorkspaces("RECENT_WORKSPACES=C\:\\new\\ws1\nC\:\\ws2" & vbCrLf))
         Assert.Empty(ReadWorkspaces("RECENT_WORKSPACES_PROTOCOL=3" & vbCrLf))
         Assert.Empty(ReadWorkspaces(Nothing))
     End Sub
@@ -110,7 +111,15 @@ Public Class IntegrationTests
             If sSections.Contains(sOther) Then Assert.Equal(3, sUpdated.Split({sOther}, StringSplitOptions.None).Length)
         Next
 
-        Assert.Equal(sNew, UpdateHistory("<launchHistory>" & vbCrLf & "</launchHistory>" & vbCrLf))
+        ' A history without the external tools group, or with other line breaks, keeps its run history.
+        Dim sRun As String = "<launchGroup id=""org.eclipse.debug.ui.launchGroup.run"">" & vbCrLf & "<mruHistory>" & vbCrLf & sOther & "</mruHistory>" & vbCrLf & "</launchGroup>" & vbCrLf
+        For Each sHistory As String In {"<launchHistory>" & vbCrLf & sRun, ("<launchHistory>" & vbCrLf & sGroup & "</launchGroup>" & vbCrLf & sRun).Replace(vbCrLf, vbLf)}
+            Dim sUpdated As String = UpdateHistory(sHistory & "</launchHistory>" & vbCrLf)
+            AssertEntryInGroup(sUpdated)
+            Assert.Contains(sRun, sUpdated)
+        Next
+
+        Assert.Equal(sNew, UpdateHistory("<launchHistory/>" & vbCrLf))
     End Sub
 
     <Fact>
