@@ -136,11 +136,11 @@ Public Class frmIEclipse34
                 sSeparator = New String() {"\n"}
                 asWorkspaces = sSubString.Replace("\\", ControlChars.NullChar).Split(sSeparator, StringSplitOptions.RemoveEmptyEntries)
 
-                ' This undoes the properties-file escapes in each path. For example,
-                ' C\:\\ws1\nC\:\\ws2 becomes C:\ws1 and C:\ws2.
+                ' This undoes the properties-file escapes in each path (such as \:, \# and \u00E9) and
+                ' puts the backslashes back. For example, C\:\\ws1\nC\:\\ws2 becomes C:\ws1 and C:\ws2.
                 For i = (asWorkspaces.GetLowerBound(0)) To (asWorkspaces.GetUpperBound(0))
+                    asWorkspaces(i) = System.Text.RegularExpressions.Regex.Unescape(asWorkspaces(i))
                     asWorkspaces(i) = asWorkspaces(i).Replace(ControlChars.NullChar, "\")
-                    asWorkspaces(i) = asWorkspaces(i).Replace("\:", ":")
                 Next
             End If
         End If

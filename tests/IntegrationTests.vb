@@ -90,6 +90,7 @@ Public Class IntegrationTests
     Public Sub WorkspacesAreReadFromThePrefsFile()
         Assert.Equal({"C:\ws1", "D:\work\ws2"}, ReadWorkspaces("RECENT_WORKSPACES=C\:\\ws1\nD\:\\work\\ws2" & vbCrLf))
         Assert.Equal({"C:\new\ws1", "C:\ws2"}, ReadWorkspaces("RECENT_WORKSPACES=C\:\\new\\ws1\nC\:\\ws2" & vbCrLf))
+        Assert.Equal({"C:\José\C#\ws"}, ReadWorkspaces("RECENT_WORKSPACES=C\:\\Jos\u00E9\\C\#\\ws" & vbCrLf))
         Assert.Empty(ReadWorkspaces("RECENT_WORKSPACES_PROTOCOL=3" & vbCrLf))
         Assert.Empty(ReadWorkspaces(Nothing))
     End Sub
