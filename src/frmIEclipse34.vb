@@ -316,9 +316,9 @@ Public Class frmIEclipse34
         sHookLtBegin = "<launchGroup id=""org.eclipse.ui.externaltools.launchGroup"">" & ControlChars.CrLf
         iHookLtBegin = sConfContents.IndexOf(sHookLtBegin)
         ' A history without the group gets an empty one before its end; its sections are added below.
-        If (iHookLtBegin = -1) And sConfContents.Contains("</launchHistory>") Then
+        If iHookLtBegin = -1 Then
             iHookLtBegin = sConfContents.LastIndexOf("</launchHistory>")
-            sConfContents = sConfContents.Insert(iHookLtBegin, sHookLtBegin & "</launchGroup>" & ControlChars.CrLf)
+            If iHookLtBegin > -1 Then sConfContents = sConfContents.Insert(iHookLtBegin, sHookLtBegin & "</launchGroup>" & ControlChars.CrLf)
         End If
         If iHookLtBegin = -1 Then
             bEverythingOkay = False
