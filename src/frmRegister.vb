@@ -99,7 +99,7 @@ Public Class frmRegister
 
     Private Sub btnEnterData_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEnterData.Click
         If (getData() = False) Then Exit Sub
-        frmIntEclipse34.ShowDialog()
+        frmLicenseData.ShowDialog()
     End Sub
 #End Region
 

@@ -91,7 +91,7 @@ Public Class RegistrationTests
         Dim bStayedOpen As Boolean
         Dim oMessages As List(Of String) = WithDialogs(AddressOf oRegister.btnEnterData.PerformClick,
             Sub(oForm)
-                Dim oLicence As frmIntEclipse34 = oForm
+                Dim oLicence As frmLicenseData = oForm
                 oLicence.tbLicense.Text = " "
                 oLicence.btnOk.PerformClick()
                 bStayedOpen = oLicence.Visible AndAlso oLicence.DialogResult = DialogResult.None

@@ -2,16 +2,16 @@
 ''' Dialog that takes the pasted licence reply, checks it against this machine's registration data
 ''' and, on a match, stores it and restarts.
 ''' </summary>
-Public Class frmIntEclipse34
+Public Class frmLicenseData
 
 #Region "Form Events"
 
     ' handlers for context-sensitive help
-    Private Sub frmIntEclipse34_HelpButtonClicked(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked
+    Private Sub frmLicenseData_HelpButtonClicked(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked
         ' The title-bar help button and F1 both open the same help file, with no topic chosen.
         Help.ShowHelp(Me, "uidMaker.chm")
     End Sub
-    Private Sub frmIntEclipse34_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles Me.HelpRequested
+    Private Sub frmLicenseData_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles Me.HelpRequested
         Help.ShowHelp(Me, "uidMaker.chm")
     End Sub
 

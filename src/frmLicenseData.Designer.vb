@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmIntEclipse34
+Partial Class frmLicenseData
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -24,7 +24,7 @@ Partial Class frmIntEclipse34
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager( _
-            GetType(frmIntEclipse34))
+            GetType(frmLicenseData))
         Me.pnlTop = New System.Windows.Forms.Panel
         Me.tbDesc = New System.Windows.Forms.TextBox
         Me.tbLicense = New System.Windows.Forms.TextBox
@@ -119,7 +119,7 @@ Partial Class frmIntEclipse34
         Me.ttLicense.BackColor = System.Drawing.Color.Bisque
         Me.ttLicense.IsBalloon = True
         '
-        'frmIntEclipse34
+        'frmLicenseData
         '
         Me.AcceptButton = Me.btnOk
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -132,7 +132,7 @@ Partial Class frmIntEclipse34
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "frmIntEclipse34"
+        Me.Name = "frmLicenseData"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "License Data"
