@@ -28,7 +28,7 @@ Partial Class frmIEclipse34
         Me.clbWorkspaces = New System.Windows.Forms.CheckedListBox
         Me.btnBrowse = New System.Windows.Forms.Button
         Me.tbEclipse = New System.Windows.Forms.TextBox
-        Me.lLicense = New System.Windows.Forms.Label
+        Me.lEclipse = New System.Windows.Forms.Label
         Me.pnlBottom = New System.Windows.Forms.Panel
         Me.btnOk = New System.Windows.Forms.Button
         Me.btnCancel = New System.Windows.Forms.Button
@@ -44,7 +44,7 @@ Partial Class frmIEclipse34
         Me.pnlTop.Controls.Add(Me.clbWorkspaces)
         Me.pnlTop.Controls.Add(Me.btnBrowse)
         Me.pnlTop.Controls.Add(Me.tbEclipse)
-        Me.pnlTop.Controls.Add(Me.lLicense)
+        Me.pnlTop.Controls.Add(Me.lEclipse)
         Me.pnlTop.Controls.Add(Me.pnlBottom)
         Me.pnlTop.Location = New System.Drawing.Point(0, 0)
         Me.pnlTop.Name = "pnlTop"
@@ -88,14 +88,14 @@ Partial Class frmIEclipse34
         Me.tbEclipse.Size = New System.Drawing.Size(269, 20)
         Me.tbEclipse.TabIndex = 1
         '
-        'lLicense
+        'lEclipse
         '
-        Me.lLicense.AutoSize = True
-        Me.lLicense.Location = New System.Drawing.Point(12, 19)
-        Me.lLicense.Name = "lLicense"
-        Me.lLicense.Size = New System.Drawing.Size(252, 13)
-        Me.lLicense.TabIndex = 1
-        Me.lLicense.Text = "&Path to Eclipse folder (where eclipse.exe is located):"
+        Me.lEclipse.AutoSize = True
+        Me.lEclipse.Location = New System.Drawing.Point(12, 19)
+        Me.lEclipse.Name = "lEclipse"
+        Me.lEclipse.Size = New System.Drawing.Size(252, 13)
+        Me.lEclipse.TabIndex = 1
+        Me.lEclipse.Text = "&Path to Eclipse folder (where eclipse.exe is located):"
         '
         'pnlBottom
         '
@@ -155,7 +155,7 @@ Partial Class frmIEclipse34
     End Sub
     Friend WithEvents pnlTop As System.Windows.Forms.Panel
     Friend WithEvents tbEclipse As System.Windows.Forms.TextBox
-    Friend WithEvents lLicense As System.Windows.Forms.Label
+    Friend WithEvents lEclipse As System.Windows.Forms.Label
     Friend WithEvents pnlBottom As System.Windows.Forms.Panel
     Friend WithEvents btnOk As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
