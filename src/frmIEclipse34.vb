@@ -138,7 +138,7 @@ Public Class frmIEclipse34
 
                 ' This undoes the properties-file escapes in each path (such as \:, \# and \u00E9) and
                 ' puts the backslashes back. For example, C\:\\ws1\nC\:\\ws2 becomes C:\ws1 and C:\ws2.
-                For i = (asWorkspaces.GetLowerBound(0)) To (asWorkspaces.GetUpperBound(0))
+                For i = asWorkspaces.GetLowerBound(0) To asWorkspaces.GetUpperBound(0)
                     asWorkspaces(i) = System.Text.RegularExpressions.Regex.Unescape(asWorkspaces(i))
                     asWorkspaces(i) = asWorkspaces(i).Replace(ControlChars.NullChar, "\")
                 Next
@@ -151,13 +151,12 @@ Public Class frmIEclipse34
     'Integration
     Private Sub integrate(ByVal sWorkspace As String)
 
-        Dim sFilePath As String
+        Dim sFileContents As String
         Dim sFolderPath As String
         Dim sConfPath As String
         Dim sConfContents As String
 
-        ' sFilePath holds the file contents, not a path.
-        sFilePath = (makeLaunchFileContents())
+        sFileContents = makeLaunchFileContents()
         sFolderPath = makeLaunchFileFolder(sWorkspace)
         sFolderPath &= "\uidMaker.launch"
         If My.Computer.FileSystem.FileExists(sFolderPath) Then
@@ -165,7 +164,7 @@ Public Class frmIEclipse34
         End If
         ' The launch file is written before the history, so the history entries refer to a file
         ' that already exists.
-        My.Computer.FileSystem.WriteAllText(sFolderPath, sFilePath, False)
+        My.Computer.FileSystem.WriteAllText(sFolderPath, sFileContents, False)
 
         ' The .metadata\.plugins folders were already created by makeLaunchFileFolder, so only the
         ' last level is checked here.
