@@ -14,7 +14,7 @@ Public Class frmRegPreview
     End Sub
 
     ' show registration request data
-    Private Sub frmRegistrationPreview_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmRegPreview_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' show basic registration info in To: and Subject: fields
         Me.tbTo.Text = "register@registration.example"
